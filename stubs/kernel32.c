@@ -89,13 +89,10 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def, 
     } else {
         len = strlen(value);
     }
-    if (size <= 0)
-        len = 0;
-    else if (len > (size_t)size - 1)
+    if (len > (size_t)size - 1)
         len = size - 1;
     memcpy(buf, value, len);
-    if (size > 0)
-        buf[len] = '\0';
+    buf[len] = '\0';
     free(text);
     free(path);
     return (int)len;
