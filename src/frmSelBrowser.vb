@@ -70,6 +70,7 @@ Public Class frmSelBrowser
         p.StartInfo.Verb = "open" '動詞(runas：管理者、open：普通)
         p.StartInfo.WindowStyle = ProcessWindowStyle.Normal 'ウィンドウのスタイル
         p.Start() 'プロセス開始
+        p.Dispose()
 
         txtUrl.Clear()
         Me.Close()
@@ -83,6 +84,7 @@ Public Class frmSelBrowser
         p.StartInfo.Verb = "open"
         p.StartInfo.WindowStyle = ProcessWindowStyle.Normal
         p.Start()
+        p.Dispose()
 
         txtUrl.Clear()
         Me.Close()
@@ -96,6 +98,7 @@ Public Class frmSelBrowser
         p.StartInfo.Verb = "open" '動詞(runas：管理者、open：普通)
         p.StartInfo.WindowStyle = ProcessWindowStyle.Normal 'ウィンドウのスタイル
         p.Start() 'プロセス開始
+        p.Dispose()
 
         txtUrl.Clear()
         Me.Close()
