@@ -8,10 +8,9 @@ Module PrivateProfileString
     '読込関数 
     Public Function GetIni(ByVal ApName As String, ByVal KeyName As String, ByVal Defaults As String, ByVal Filename As String) As String
         Dim RetBuf As String
-        Dim returnCode As Integer
         ' The buffer holds 255 characters, so longer values come back cut short.
         RetBuf = Space(255)
-        returnCode = GetPrivateProfileString(ApName, KeyName, Defaults, RetBuf, Len(RetBuf), Filename)
+        GetPrivateProfileString(ApName, KeyName, Defaults, RetBuf, Len(RetBuf), Filename)
         ' The API null-terminates the value inside the buffer, so the text before the first Chr(0)
         ' is the value.
         GetIni = Left(RetBuf, InStr(RetBuf, Chr(0)) - 1)
@@ -19,8 +18,7 @@ Module PrivateProfileString
 
     '書込み関数
     Public Sub PutIni(ByVal ApName As String, ByVal KeyName As String, ByVal Param As String, ByVal Filename As String)
-        Dim returnCode As Integer
-        returnCode = WritePrivateProfileString(ApName, KeyName, Param, Filename)
+        WritePrivateProfileString(ApName, KeyName, Param, Filename)
     End Sub
 
 End Module
