@@ -6,16 +6,16 @@ Public Class frmSelBrowser
     Private Sub frmSelBrowser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim saveTop As Integer = 0
         Dim saveLeft As Integer = 0
-        Dim sTmp As String
-        Dim sTmp2 As String
+        Dim sSaveTop As String
+        Dim sSaveLeft As String
 
         ' *** 画面位置の読み込み ***
-        Dim g As Rectangle = Screen.PrimaryScreen.WorkingArea
-        sTmp = GetIni(Me.ProductName, "SelBrowserTop", String.Empty, Application.LocalUserAppDataPath & "\..\" & Me.ProductName & ".ini")
-        sTmp2 = GetIni(Me.ProductName, "SelBrowserLeft", String.Empty, Application.LocalUserAppDataPath & "\..\" & Me.ProductName & ".ini")
-        If IsNumeric(sTmp) And IsNumeric(sTmp2) Then
-            saveTop = CInt(sTmp)
-            saveLeft = CInt(sTmp2)
+        Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
+        sSaveTop = GetIni(Me.ProductName, "SelBrowserTop", String.Empty, Application.LocalUserAppDataPath & "\..\" & Me.ProductName & ".ini")
+        sSaveLeft = GetIni(Me.ProductName, "SelBrowserLeft", String.Empty, Application.LocalUserAppDataPath & "\..\" & Me.ProductName & ".ini")
+        If IsNumeric(sSaveTop) And IsNumeric(sSaveLeft) Then
+            saveTop = CInt(sSaveTop)
+            saveLeft = CInt(sSaveLeft)
         End If
 
         ' The saved position is used only when both values parse and are above zero; a missing,
@@ -25,15 +25,15 @@ Public Class frmSelBrowser
             Me.Left = saveLeft
             ' Clamp to the primary screen's working area. Example: area top 0 and height 1040,
             ' saved Top 900, form height 221, so Top becomes 1040 - 221 = 819.
-            If Me.Top < g.Top Then
-                Me.Top = g.Top
-            ElseIf g.Top + g.Height < Me.Top + Me.Height Then
-                Me.Top = g.Top + g.Height - Me.Height
+            If Me.Top < area.Top Then
+                Me.Top = area.Top
+            ElseIf area.Top + area.Height < Me.Top + Me.Height Then
+                Me.Top = area.Top + area.Height - Me.Height
             End If
-            If Me.Left < g.Left Then
-                Me.Left = g.Left
-            ElseIf g.Left + g.Width < Me.Left + Me.Width Then
-                Me.Left = g.Left + g.Width - Me.Width
+            If Me.Left < area.Left Then
+                Me.Left = area.Left
+            ElseIf area.Left + area.Width < Me.Left + Me.Width Then
+                Me.Left = area.Left + area.Width - Me.Width
             End If
         End If
 
